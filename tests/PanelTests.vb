@@ -1,7 +1,4 @@
-Imports System.Reflection
-Imports Microsoft.VisualBasic.ApplicationServices
-
-Public Class PanelTests
+Partial Public Class PanelTests
     Implements IDisposable
 
     Private Form As Form1
@@ -12,6 +9,7 @@ Public Class PanelTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Form IsNot Nothing Then Form.Dispose()
+        Processor.Close()
     End Sub
 
     <Fact>
